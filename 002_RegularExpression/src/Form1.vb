@@ -220,12 +220,12 @@ Public Class Form1
 
         AddHandler My.Settings.SettingChanging, AddressOf Settings_SettingChanging '設定が変更されたとき発生 イベントに関連付ける
 
-        Me.Visible = True
-        Application.DoEvents()
-
         ' GetCommandLineArgs puts the program path at index 0, so index 1 is the file or URL and
         ' index 2 the pattern. Form1_Shown reads them.
         Command = Environment.GetCommandLineArgs  'Exeコールのコマンドがある場合 Command(1):ファイルパス　Command(2):正規表現パターン を分解読み込み
+        Me.Visible = True
+        Application.DoEvents()
+
         Initial = False
 
     End Sub
