@@ -256,9 +256,14 @@ Public Class Form1
                 Dim WK As String = Command(2)
                 My.Forms.Form1.ComboBox1.Text = WK
             End If
-            ' Command(1) goes to WebNabigate whether it is a URL or a path.
+            ' An existing file is read as at a normal start; anything else goes to WebNabigate.
             ToolStripTextBox1.Text = Command(1)
-            WebNabigate(ToolStripTextBox1.Text)
+            If File.Exists(Command(1)) Then
+                filename = Command(1)
+                readFile()     'ファイルを読み込む
+            Else
+                WebNabigate(ToolStripTextBox1.Text)
+            End If
             ToolStripButton1.PerformClick()   'パターンマッチング開始
 
         Else
@@ -524,6 +529,8 @@ Public Class Form1
         TextBox1.Width = Text1Width
         ' The path box gets the form width minus the other tool strip items and a 50-pixel margin.
         ToolStripTextBox1.Width = Me.Width - sumWidth
+        ' Mono lays the path box out by the width of its text; a MinimumSize keeps it this wide.
+        ToolStripTextBox1.TextBox.MinimumSize = New System.Drawing.Size(Me.Width - sumWidth, 0)
         ComboBox1.Width = Me.Width - 56
         TextBox3.Width = Me.Width - 36 - Text1Width
         If TextBox3.Width <= 50 Then
@@ -819,7 +826,7 @@ Public Class Form1
         Dim s As String
         Dim iBox As String
 
-        s = PtrnPath & "\Pattern.txt"
+        s = PtrnPath & IO.Path.DirectorySeparatorChar & "Pattern.txt"
         iBox = InputBox("パターンの名称を入力", "パターンの指定")
         SaveFileDialog1.InitialDirectory = PtrnPath '最後に開いた/保存したフォルダを指定
         SaveFileDialog1.FileName = s
@@ -835,7 +842,7 @@ Public Class Form1
         'ファイル名を取得する
         If res = DialogResult.OK Then
             s = SaveFileDialog1.FileName
-            PtrnPath = s.Substring(0, s.LastIndexOf("\"))   ' 最後に開いた/保存したフォルダの全パス
+            PtrnPath = s.Substring(0, s.LastIndexOf(IO.Path.DirectorySeparatorChar))   ' 最後に開いた/保存したフォルダの全パス
             My.Settings.PtrnPath = PtrnPath
         Else
             Exit Sub
@@ -865,7 +872,7 @@ Public Class Form1
         'ファイル名を取得する
         If res = DialogResult.OK Then
             filename = (OpenFileDialog1.FileName)   '選択されたファイルのファイル名を取得
-            RootPath = filename.Substring(0, filename.LastIndexOf("\"))  'その部分を代入
+            RootPath = filename.Substring(0, filename.LastIndexOf(IO.Path.DirectorySeparatorChar))  'その部分を代入
             My.Settings.RootPath = RootPath
             System.Diagnostics.Process.Start(filename)  'ファイルをテキストエディタで開く
         Else
@@ -905,6 +912,7 @@ Public Class Form1
             Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding(SetType)  'ロードする際の文字群指定
             sr = New System.IO.StreamReader(resStream, enc)
             TextBox1.Text = sr.ReadToEnd()   ' 取得したhtmlソースを読み込む
+            sr.Close()   '接続を解放する
             conLen = hResponse.Headers("Content-Type")   'レスポンスヘッダーの Content-Type を取得
             ' The empty alternatives make the quotes optional, and group 1 runs to the next quote
             ' or ">". Example: content="text/html; charset=euc-jp"> gives "euc-jp", and
@@ -950,6 +958,7 @@ Public Class Form1
                     Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding(ThisType)  'ロードする際の文字群指定
                     sr = New System.IO.StreamReader(resStream, enc)
                     TextBox1.Text = sr.ReadToEnd()   ' 取得したhtmlソースを読み込む
+                    sr.Close()   '接続を解放する
                 End If
             End If
 
@@ -1426,7 +1435,6 @@ Public Class Form1
     ''' option is.
     ''' </summary>
     Private Sub SavingStatus()
-        My.Settings.None = None
         My.Settings.SingleLine = SingleLine
         My.Settings.Multi = Multi
         My.Settings.Capital = Capital
@@ -1441,6 +1449,7 @@ Public Class Form1
             ToolStripMenuItem1.Checked = True
             None = True
         End If
+        My.Settings.None = None
 
     End Sub
 
@@ -1639,7 +1648,7 @@ Public Class Form1
             Exit Sub
         End If
         'サーバーでなく、ファイルから読み込む場合のhtmlフォルダ名を格納
-        RootPath = filename.Substring(0, filename.LastIndexOf("\"))
+        RootPath = filename.Substring(0, filename.LastIndexOf(IO.Path.DirectorySeparatorChar))
         My.Settings.RootPath = RootPath
         My.Settings.filename = filename
         readFile() 'ファイルを読み込む
@@ -1662,7 +1671,7 @@ Public Class Form1
             'ファイル名を取得する
             If res = DialogResult.OK Then
                 filename = (OpenFileDialog1.FileName)   '選択されたファイルのファイル名を取得
-                RootPath = filename.Substring(0, filename.LastIndexOf("\"))  'その部分を代入
+                RootPath = filename.Substring(0, filename.LastIndexOf(IO.Path.DirectorySeparatorChar))  'その部分を代入
                 My.Settings.RootPath = RootPath
                 LoadShortcut()
             Else
@@ -1708,7 +1717,7 @@ Public Class Form1
         If res = DialogResult.OK Then
             filename = (SaveFileDialog1.FileName)   '選択されたファイルのファイル名を取得
             '保存先フォルダ名を格納
-            RootPath = filename.Substring(0, filename.LastIndexOf("\"))  'その部分を代入
+            RootPath = filename.Substring(0, filename.LastIndexOf(IO.Path.DirectorySeparatorChar))  'その部分を代入
             My.Settings.RootPath = RootPath
             'ファイルセーブ
             SaveFile()
@@ -1885,7 +1894,7 @@ Public Class Form1
         MsecToolStripMenuItem4.Checked = True
     End Sub
 
-    Private Sub MsecToolStripMenuItem5_Click(sender As Object, e As EventArgs)
+    Private Sub MsecToolStripMenuItem5_Click(sender As Object, e As EventArgs) Handles MsecToolStripMenuItem5.Click
         'マッチングタイムアウト値を設定　100sec
         MaxTimeout = 100000
         clearCheck()
@@ -1900,6 +1909,7 @@ Public Class Form1
         MsecToolStripMenuItem3.Checked = False
         MsecToolStripMenuItem4.Checked = False
         MsecToolStripMenuItem5.Checked = False
+        My.Settings.MaxTimeOut = MaxTimeout  '選んだタイムアウト値を保存
 
     End Sub
 
