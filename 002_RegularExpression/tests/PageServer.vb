@@ -34,6 +34,7 @@ Public Class PageServer
                 Dim body As Byte() = Nothing
                 If pages.TryGetValue(context.Request.Url.AbsolutePath.TrimStart("/"c), body) Then
                     context.Response.ContentType = "text/html"
+                    context.Response.ContentLength64 = body.Length
                     context.Response.OutputStream.Write(body, 0, body.Length)
                 Else
                     context.Response.StatusCode = 404
