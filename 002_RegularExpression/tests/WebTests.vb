@@ -19,6 +19,14 @@ Public Class WebTests
     End Sub
 
     <Fact>
+    Public Sub AUrlLeftInThePathBoxIsReadAtStart()
+        Settings.filename = server.Add("plain", "<p>last page</p>", "utf-8")
+        Dim form = Open()
+        Assert.Contains("last page", form.TextBox1.Text)
+        Assert.True(form.ToolStripButton3.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub AutoReadsThePageAgainInTheCharsetItDeclares()
         Dim url = server.Add("sjis", Japanese, "shift_jis")
         Dim form = Open()
