@@ -64,5 +64,6 @@ Public MustInherit Class FormTestBase
             form.Dispose()
         Next
         Application.DoEvents()
+        IO.Directory.Delete(Folder, True)
     End Sub
 End Class
