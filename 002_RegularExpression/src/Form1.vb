@@ -856,7 +856,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Opens the chosen file with the program associated with it through Process.Start; nothing is
+    ''' Opens the chosen file with the program associated with it: through Process.Start on Windows,
+    ''' through xdg-open under Mono, which does not open a document by its association. Nothing is
     ''' loaded into this form.
     ''' </summary>
     Private Sub ToolStripButton9_Click(sender As Object, e As EventArgs) Handles ToolStripButton9.Click
@@ -874,7 +875,11 @@ Public Class Form1
             filename = (OpenFileDialog1.FileName)   '選択されたファイルのファイル名を取得
             RootPath = filename.Substring(0, filename.LastIndexOf(IO.Path.DirectorySeparatorChar))  'その部分を代入
             My.Settings.RootPath = RootPath
-            System.Diagnostics.Process.Start(filename)  'ファイルをテキストエディタで開く
+            If Environment.OSVersion.Platform = PlatformID.Unix Then
+                System.Diagnostics.Process.Start("xdg-open", """" & filename & """")  'Mono は関連付けで開かないので xdg-open に渡す
+            Else
+                System.Diagnostics.Process.Start(filename)  'ファイルをテキストエディタで開く
+            End If
         Else
             Exit Sub
         End If

@@ -2,6 +2,16 @@ Imports System.Text.RegularExpressions
 
 Public Class Form2
 
+    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' Restores the position saved in FormClosing.
+        Me.Location = New Point(My.Settings.F2X, My.Settings.F2Y)
+    End Sub
+
+    Private Sub Form2_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        My.Settings.F2X = Me.Location.X
+        My.Settings.F2Y = Me.Location.Y
+    End Sub
+
     ''' <summary>
     ''' Form1 sets Tag to "Tag" before it opens this window with a found word in TextBox5. The same
     ''' instance is shown again and again, so the pattern is made on every opening, not only the

@@ -15,10 +15,19 @@ Public Class CreationTests
     End Function
 
     <Fact>
-    Public Sub OkPutsTheCapturePatternAroundTheFoundWordIntoTheComboBox()
+    Public Sub OkPutsTheCapturePatternAroundTheFoundWordIntoTheComboBoxAndKeepsThePlace()
         Dim form = FindWord("価格")
-        Answer(Title, "OK")
+        Settings.F2X = 120
+        Settings.F2Y = 90
+        Dim opened As Point
+        Answer(Title, "OK",
+               Sub(window)
+                   opened = window.Location
+                   window.Location = New Point(200, 150)
+               End Sub)
         form.ToolStripButton7.PerformClick()
+        Assert.Equal(New Point(120, 90), opened)
+        Assert.Equal({200, 150}, {Settings.F2X, Settings.F2Y})
         Assert.Equal("(.{0,50})価格(.{0,50})", form.ComboBox1.Text)
         Dim found As Match = Regex.Match(form.TextBox1.Text, form.ComboBox1.Text)
         Assert.Equal("<td>商品A ", found.Groups(1).Value)

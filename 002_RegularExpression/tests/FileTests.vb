@@ -46,6 +46,25 @@ Public Class FileTests
     End Sub
 
     <Fact>
+    Public Sub ThePatternFileChosenIsHandedToXdgOpen()
+        Dim patterns = Page("Pattern.txt", "≪ 数字 ≫")
+        Dim received = IO.Path.Combine(Folder, "received")
+        Dim opener = Page("xdg-open", "#!/bin/sh" & vbLf & "echo ""$1"" > """ & received & """" & vbLf)
+        Process.Start("chmod", "+x " & opener).WaitForExit()
+        Dim path = Environment.GetEnvironmentVariable("PATH")
+        Environment.SetEnvironmentVariable("PATH", Folder & IO.Path.PathSeparator & path)
+        Try
+            Dim form = Open()
+            AnswerFile("Open", patterns)
+            form.ToolStripButton9.PerformClick()
+            WaitFor(Function() IO.File.Exists(received) AndAlso IO.File.ReadAllText(received).EndsWith(vbLf))
+        Finally
+            Environment.SetEnvironmentVariable("PATH", path)
+        End Try
+        Assert.Equal(patterns & vbLf, IO.File.ReadAllText(received))
+    End Sub
+
+    <Fact>
     Public Sub DroppedTextReplacesTheBoxesAndADroppedPathIsRead()
         Dim path = Page("dropped.txt", "dropped file")
         Dim form = Open()
