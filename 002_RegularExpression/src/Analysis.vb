@@ -46,9 +46,11 @@ Public Class Analysis
         Answer = ""
         Result = ""
         PtNum = 1
+        Reference = 0
         ' "＝又は＝∈" is the label printed for each "|" at this level. Conditional groups pass a
         ' different label.
-        Return Analys(Answer, Patterns.Length(), "＝又は＝∈")
+        Answer = Analys(Answer, Patterns.Length(), "＝又は＝∈")
+        Return Answer
     End Function
     '************************************************************************
     Private Function InsCrLf(ByVal Answer As String) As String
@@ -592,7 +594,7 @@ Public Class Analysis
                         PtNum += 1
                         If OptEnd = True Then
                             Tail = "⊥◎Optionここまで∈"
-                            AddResult("/Option}")
+                            ETst = "/Option}"
                             Answer = Analys(Answer, LastEntry, "＝又は＝∈")
                         Else
                             ' The inline form "(?i)" adds no Tail or summary closer, since its ")"
@@ -603,6 +605,7 @@ Public Class Analysis
 
                     Case Else
                         If OROnly Then
+                            Reference += 1
                             Answer = Answer & AlignToLeft(Answer) & "▼キャプチャ/いづれかの条件でキャプチャ∈"
                             Result += "【"
                             Answer = Analys(Answer, LastEntry, "＝又は＝∈")
@@ -683,10 +686,11 @@ Public Class Analysis
                     ' the escaped character.
                     Answer = Escape(Answer, PtNum)
                 Case Else
-                    ' A range needs a start that is an ASCII letter or digit. "a-f" becomes
-                    ' "(a～f)" and PtNum skips past the "-" and the "f"; otherwise the "-" is
-                    ' listed as an ordinary member on the next pass.
-                    If Mid(Patterns, PtNum, 1) = "-" Then
+                    ' A range needs a start that is an ASCII letter or digit and an end other
+                    ' than the closing "]". "a-f" becomes "(a～f)" and PtNum skips past the "-"
+                    ' and the "f"; otherwise the "-" is listed as an ordinary member on the next
+                    ' pass.
+                    If Mid(Patterns, PtNum, 1) = "-" AndAlso Mid(Patterns, PtNum + 1, 1) <> "]" Then
                         Dim Before As Integer = Asc(Fin)
                         If (Before >= Asc("0") And Before <= Asc("9")) Or (Before >= Asc("A") And Before <= Asc("Z")) Or (Before >= Asc("a") And Before <= Asc("z")) Then
                             Answer = Answer & "(" & Fin & "～" & Mid(Patterns, PtNum + 1, 1) & ")"

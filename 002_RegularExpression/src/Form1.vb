@@ -154,9 +154,9 @@ Public Class Form1
         '読み解き表示
         Label3.Text = "マッチング結果（ESCでマッチングを中断）"
 
-        ' The list is stored comma-joined by Button3_Click. Empty pieces are skipped, so an empty
-        ' setting loads no items.
-        Patern = My.Settings.Paterns.Split(New Char() {","c})
+        ' The list is stored one pattern a line by Button3_Click, since a pattern may hold commas.
+        ' Empty pieces are skipped, so an empty setting loads no items.
+        Patern = My.Settings.Paterns.Split(New Char() {vbLf})
         For Each aString As String In Patern
             If Not aString = "" Then
                 ComboBox1.Items.Add(aString)     'Pattern をComboBoxにロード
@@ -353,6 +353,7 @@ Public Class Form1
 
             Try                 'Matchを全検索
                 mc = TakeMatches(ComboBox1.Text, ThisOption, TextBox1.Text)
+                If mc Is Nothing Then Exit Try 'エラーはTakeMatchesが表示済み
                 If mc.Count > 0 Then  '表示
                     DisplayCR("■■" & mc.Count.ToString & "件 Match しました■■")
                     DisplayCR("")
@@ -682,7 +683,7 @@ Public Class Form1
                 My.Settings.font = fd.Font
                 setFont(fd.Font)
             Else
-                My.Settings.font = Me.Font
+                My.Settings.font = TextBox1.Font
             End If
         End With
 
@@ -785,7 +786,7 @@ Public Class Form1
         Dim itm As String
         Dim sr As New System.IO.StreamReader(filename, System.Text.Encoding.Default)  'ファイル読み込み用オブジェクトの生成
         itm = sr.ReadLine   'ファイル1行目内容を取得し確認
-        If itm.Contains("[InternetShortcut]") Then
+        If itm IsNot Nothing AndAlso itm.Contains("[InternetShortcut]") Then
             itm = itm & sr.ReadLine   '2行目を取得
             Dim Mat As Match = TakeMatch("(https?://[^\s\n]+)", System.Text.RegularExpressions.RegexOptions.Singleline Or System.Text.RegularExpressions.RegexOptions.IgnoreCase, itm)
             If Mat.Success Then
@@ -953,17 +954,23 @@ Public Class Form1
                 ' FindString is a case-insensitive prefix search, so this only requires the name
                 ' to start like a listed entry; GetEncoding receives ThisType itself.
                 If Not ComboBox2.FindString(ThisType) = -1 Then
-                    Dim hRequest As System.Net.HttpWebRequest =
-                        DirectCast(System.Net.WebRequest.Create(filename), System.Net.HttpWebRequest)
-                    hRequest.UserAgent = U_Agent
-                    'URLを指定して応答を返す
-                    Dim hResponse As System.Net.WebResponse = hRequest.GetResponse()
-                    resStream = hResponse.GetResponseStream()
-                    'html文のcharsetで指定された文字群で読み込み処理をする
-                    Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding(ThisType)  'ロードする際の文字群指定
-                    sr = New System.IO.StreamReader(resStream, enc)
-                    TextBox1.Text = sr.ReadToEnd()   ' 取得したhtmlソースを読み込む
-                    sr.Close()   '接続を解放する
+                    Try
+                        Dim hRequest As System.Net.HttpWebRequest =
+                            DirectCast(System.Net.WebRequest.Create(filename), System.Net.HttpWebRequest)
+                        hRequest.UserAgent = U_Agent
+                        'URLを指定して応答を返す
+                        Dim hResponse As System.Net.WebResponse = hRequest.GetResponse()
+                        resStream = hResponse.GetResponseStream()
+                        'html文のcharsetで指定された文字群で読み込み処理をする
+                        Dim enc As System.Text.Encoding = System.Text.Encoding.GetEncoding(ThisType)  'ロードする際の文字群指定
+                        sr = New System.IO.StreamReader(resStream, enc)
+                        TextBox1.Text = sr.ReadToEnd()   ' 取得したhtmlソースを読み込む
+                        sr.Close()   '接続を解放する
+                    Catch ex As System.Exception   '読み直せない場合はメッセージを表示
+                        TextBox1.Text = vbCrLf & "   html の読み込みに失敗しました。"
+                        filename = ""
+                        ToolStripTextBox1.Text = ""
+                    End Try
                 End If
             End If
 
@@ -1302,6 +1309,8 @@ Public Class Form1
             Multi = False
             ToolStripMenuItem2.Checked = True
             SingleLine = True
+            ToolStripMenuItem9.Checked = False   'ECMAScriptも未選択に
+            ECMAS = False
         Else
             ToolStripMenuItem1.Checked = False
             None = False
@@ -1596,8 +1605,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Joins all entries with commas into My.Settings.Paterns, which Form1_Load reads back.
-    ''' Substring(1) drops the leading comma, and an empty list stores "".
+    ''' Joins all entries with line feeds into My.Settings.Paterns, which Form1_Load reads back.
+    ''' Substring(1) drops the leading line feed, and an empty list stores "".
     ''' </summary>
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         '保存ボタンクリック時の処理
@@ -1610,7 +1619,7 @@ Public Class Form1
             buff = ""
             If ComboBox1.Items.Count >= 1 Then
                 For i = 0 To ComboBox1.Items.Count - 1
-                    buff = buff & "," & ComboBox1.Items(i)
+                    buff = buff & vbLf & ComboBox1.Items(i)
                 Next
                 buff = buff.Substring(1)
             End If
@@ -1626,7 +1635,7 @@ Public Class Form1
 
         Try
             If ComboBox1.FindStringExact(ComboBox1.Text) > -1 Then    'コンボボックスに登録されている場合　　その登録を削除
-                ComboBox1.Items.RemoveAt(ComboBox1.SelectedIndex)
+                ComboBox1.Items.RemoveAt(ComboBox1.FindStringExact(ComboBox1.Text))
             End If
             ComboBox1.SelectedIndex = 0
         Catch ex As Exception

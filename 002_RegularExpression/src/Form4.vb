@@ -545,13 +545,13 @@ Public Class Form4
     ''' </summary>
     Private Sub SearchKeyword()
         Dim stResult As String = ""
-        Doc = Me.WebBrowser1.Document.DomDocument
-        Body = CType(Doc.body, IHTMLBodyElement)
-
-        If Doc Is Nothing Then
+        ' No page, or one still loading, has no document or body to search.
+        If Me.WebBrowser1.Document Is Nothing OrElse Me.WebBrowser1.Document.Body Is Nothing Then
             MessageBox.Show("Documentが空です")
             Exit Sub
         End If
+        Doc = Me.WebBrowser1.Document.DomDocument
+        Body = CType(Doc.body, IHTMLBodyElement)
 
         If objRange Is Nothing Then
             objRange = Body.createTextRange
@@ -583,6 +583,7 @@ Public Class Form4
             objRange = Nothing
             Body = Nothing
             Doc = Nothing
+            I = 0   '範囲を失ったので保存した一致は使えない
         End Try
 
         dspBMK = 0
@@ -616,9 +617,8 @@ Public Class Form4
         Body = CType(Doc.body, IHTMLBodyElement)
 
 
-        If objRange Is Nothing Then
-            objRange = Body.createTextRange
-        End If
+        ' A new range over the whole body, so highlights before the current match are found too.
+        objRange = Body.createTextRange
         Do While objRange.findText(PreWord, 1073741823, 0)
             objRange.execCommand("BackColor", False, "White")
             objRange.collapse(False)

@@ -5,28 +5,28 @@ Public Class ListTests
     <Fact>
     Public Sub PatternsAreAddedOnceSortedStoredAndRemoved()
         Dim form = Open()
-        For Each pattern In {"b+", "a+", "b+"}
+        For Each pattern In {"b{1,2}", "a+", "b{1,2}"}
             form.ComboBox1.Text = pattern
             form.Button1.PerformClick()
         Next
-        Assert.Equal({"a+", "b+"}, form.ComboBox1.Items.Cast(Of String))
+        Assert.Equal({"a+", "b{1,2}"}, form.ComboBox1.Items.Cast(Of String))
 
         form.Button2.PerformClick()
         Assert.True(form.ComboBox1.Sorted)
         Assert.Equal("昇順", form.Button2.Text)
         form.ComboBox1.Text = "0"
         form.Button1.PerformClick()
-        Assert.Equal({"0", "a+", "b+"}, form.ComboBox1.Items.Cast(Of String))
+        Assert.Equal({"0", "a+", "b{1,2}"}, form.ComboBox1.Items.Cast(Of String))
 
         form.ComboBox1.SelectedIndex = 1
         form.Button4.PerformClick()
-        Assert.Equal({"0", "b+"}, form.ComboBox1.Items.Cast(Of String))
+        Assert.Equal({"0", "b{1,2}"}, form.ComboBox1.Items.Cast(Of String))
         form.Button3.PerformClick()
-        Assert.Equal("0,b+", Settings.Paterns)
+        Assert.Equal("0" & vbLf & "b{1,2}", Settings.Paterns)
 
         form.Close()
         Dim next_ = Open()
-        Assert.Equal({"0", "b+"}, next_.ComboBox1.Items.Cast(Of String))
+        Assert.Equal({"0", "b{1,2}"}, next_.ComboBox1.Items.Cast(Of String))
         Assert.Equal("昇順", next_.Button2.Text)
     End Sub
 

@@ -105,6 +105,24 @@ Public Class MatchingTests
         Assert.Contains("■Match(1)■t" & vbCrLf, form.TextBox3.Text)
         form.ToolStripMenuItem2.PerformClick()
         Assert.False(form.ToolStripMenuItem9.Checked)
+        form.ToolStripMenuItem9.PerformClick()
+        form.ToolStripMenuItem3.PerformClick()
+        Assert.Equal({True, False}, {form.ToolStripMenuItem2.Checked, form.ToolStripMenuItem9.Checked})
+        form.ToolStripButton1.PerformClick()
+        Assert.StartsWith("■■1件", form.TextBox3.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AnInvalidPatternStopsAfterItsMessage()
+        Dim form = Open()
+        form.TextBox1.Text = "aaa"
+        form.ComboBox1.Text = "a{2,1}"
+        Dim shown As Boolean
+        Answer("Error", "OK", Sub(box) shown = True)
+        form.ToolStripButton1.PerformClick()
+        Assert.True(shown)
+        Assert.Equal("", form.TextBox3.Text)
+        Assert.False(form.Label4.Visible)
     End Sub
 
     <Fact>
@@ -117,5 +135,15 @@ Public Class MatchingTests
         Assert.Contains("モデル表記凡例", form.TextBox3.Text)
         Assert.Contains("{x2～5}", form.TextBox3.Text)
         Assert.Equal("正規表現解釈", form.Label3.Text)
+    End Sub
+
+    <Fact>
+    Public Sub AnalysisCountsEveryCaptureGroupOfEachPatternAndKeepsItsResult()
+        Dim analysis As New Global.RegularExpression.Analysis With {.Pattren = "(a|b)\1"}
+        Dim answer = analysis.StartAnalysis()
+        Assert.Contains("<1> 番目のキャプチャ値", answer)
+        Assert.Equal(answer, analysis.AnalysisResult)
+        analysis.Pattren = "a\1"
+        Assert.DoesNotContain("番目のキャプチャ値", analysis.StartAnalysis())
     End Sub
 End Class

@@ -52,10 +52,12 @@ Public Class WebTests
     <Fact>
     Public Sub APageThatCannotBeReadSaysSoAndClearsThePathBox()
         Dim form = Open()
-        form.ToolStripTextBox1.Text = server.Address & "missing"
-        form.ToolStripButton3.PerformClick()
-        Assert.Contains("html の読み込みに失敗しました", form.TextBox1.Text)
-        Assert.Equal("", form.ToolStripTextBox1.Text)
+        For Each url In {server.Address & "missing", server.Add("unknown", "<meta charset=""shift"">", "utf-8")}
+            form.ToolStripTextBox1.Text = url
+            form.ToolStripButton3.PerformClick()
+            Assert.Contains("html の読み込みに失敗しました", form.TextBox1.Text)
+            Assert.Equal("", form.ToolStripTextBox1.Text)
+        Next
     End Sub
 
     <Fact>

@@ -11,7 +11,7 @@ Public Class WindowTests
         Settings.FW = 900
         Settings.None = False
         Settings.Capital = True
-        Settings.Paterns = "b+,a+"
+        Settings.Paterns = "b+" & vbLf & "a+"
         Settings.Combo2Index = 2
         Settings.MeTopMost = True
         Settings.MaxTimeOut = 10
@@ -109,6 +109,12 @@ Public Class WindowTests
         reference.量指定子ToolStripMenuItem.PerformClick()
         Assert.Equal("Quick Reference 量指定子", reference.Text)
         Assert.True(reference.量指定子ToolStripMenuItem.Checked)
+        ' Enter in the keyword box, as the system delivers it, with no document to search.
+        reference.TextBox1.Text = "量"
+        Dim shown As Boolean
+        Answer("", "OK", Sub(box) shown = True)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(reference.TextBox1, {New KeyEventArgs(Keys.Enter)})
+        Assert.True(shown)
         reference.Button7.PerformClick()
         Assert.Equal("Quick Reference　本アプリの使い方", reference.Text)
         Assert.False(reference.量指定子ToolStripMenuItem.Checked)
