@@ -4,16 +4,12 @@ Imports System.Text.RegularExpressions
 
 Public Class Form1
     Dim filename As String
-    Dim ObtainStreamComp As Boolean
-    Dim ErrorDownload As Boolean
     ''' <summary>
     ''' True only while Form1_Load runs. LocationChanged, SizeChanged and the ComboBox2 index change
     ''' skip saving while it is set.
     ''' </summary>
     Dim Initial As Boolean = True
     Dim Text1Width As Integer      'TextBox1の幅（TextBox3の表示開始位置）
-    Dim preText1Width As Integer = 0   'TextBox3の表示開始位置のバックアップ
-    Dim TopToolBar As Integer = 29   'ToolBar の Top
     Dim TextBoxTop As Integer = 51   'ComboBox の Top
     Dim ListBoxTop As Integer = 95   'TextBox1,3 の Top
     Dim LabelTextTop As Integer = 36  'Label2 Text用の Label の Top
@@ -61,7 +57,7 @@ Public Class Form1
 
         Me.Visible = False
 
-        Dim Height As Integer = Screen.PrimaryScreen.Bounds.Height
+        Dim screenHeight As Integer = Screen.PrimaryScreen.Bounds.Height
         Dim screenWidth As Integer = Screen.PrimaryScreen.Bounds.Width
 
         Me.Location = New System.Drawing.Point(My.Settings.FX, My.Settings.FY)   'Formを移動
@@ -74,7 +70,7 @@ Public Class Form1
             Me.Location = New System.Drawing.Point(0, My.Settings.FY)
             My.Settings.FX = 0
         End If
-        If My.Settings.FY < 0 Or My.Settings.FY > (Height - Me.Height) Then
+        If My.Settings.FY < 0 Or My.Settings.FY > (screenHeight - Me.Height) Then
             Me.Location = New System.Drawing.Point(My.Settings.FX, 0)
             My.Settings.FY = 0
         End If
@@ -87,15 +83,13 @@ Public Class Form1
 
         RootPath = My.Settings.RootPath   '前回使用したファイルの格納先
         If RootPath = "" Then
-            Dim strPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)    '取得フォルダは My Doc
-            RootPath = strPath
+            RootPath = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)    '取得フォルダは My Doc
             My.Settings.RootPath = RootPath
         End If
 
         PtrnPath = My.Settings.PtrnPath   '前回　Pattern　保存先に使用したフォルダ
         If PtrnPath = "" Then
-            Dim strPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)    '取得フォルダは My Doc
-            PtrnPath = strPath
+            PtrnPath = System.Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments)    '取得フォルダは My Doc
             My.Settings.PtrnPath = PtrnPath
         End If
 
@@ -195,7 +189,6 @@ Public Class Form1
         ComboBox2.SelectedIndex = My.Settings.Combo2Index
         ' SelectedIndexChanged ignores the change above while Initial is True, so SetType and
         ' AutoCharset are set here. In Auto mode the first download is decoded as UTF-8.
-        SetType = ComboBox2.SelectedItem()
         If ComboBox2.SelectedIndex = 0 Then
             AutoCharset = True
             SetType = "UTF-8"     'Auto の時　仮名
@@ -238,12 +231,7 @@ Public Class Form1
     ''' </summary>
     Private Sub Settings_SettingChanging(ByVal sender As Object, ByVal e As System.Configuration.SettingChangingEventArgs)
         If WindowState <> FormWindowState.Normal Then   'Form が最大化、最小化されている と settings の位置、サイズを変更しない
-            ' The nested test amounts to cancelling whenever SettingName is FX, FY, FW or FH.
-            If e.SettingName <> "FX" And e.SettingName <> "FY" And e.SettingName <> "FW" Then
-                If e.SettingName = "FH" Then
-                    e.Cancel = True
-                End If
-            Else
+            If e.SettingName = "FX" Or e.SettingName = "FY" Or e.SettingName = "FW" Or e.SettingName = "FH" Then
                 e.Cancel = True
             End If
         End If
@@ -253,8 +241,7 @@ Public Class Form1
         'Form 表示後の処理
         If Command.Length = 2 Or Command.Length = 3 Then
             If Command.Length = 3 Then
-                Dim WK As String = Command(2)
-                My.Forms.Form1.ComboBox1.Text = WK
+                ComboBox1.Text = Command(2)
             End If
             ' An existing file is read as at a normal start; anything else goes to WebNabigate.
             ToolStripTextBox1.Text = Command(1)
@@ -387,12 +374,10 @@ Public Class Form1
                         End While
 
                         If mcN.Count > 0 Then 'nameグループ抽出し表示
-                            Dim wk As String
                             capturCounter = 1
                             ' capturCounter stays 1 here and selects the name captured by the scan
                             ' above. m.Groups(name) then looks that name up in the current match.
                             For Each g In mcN
-                                wk = g.Groups(capturCounter).Value
                                 Display("≪" & g.Groups(capturCounter).Value & "≫")
                                 DisplayCR(m.Groups(g.Groups(capturCounter).Value).Value)
                             Next
@@ -873,7 +858,7 @@ Public Class Form1
         Dim res As DialogResult = OpenFileDialog1.ShowDialog()
         'ファイル名を取得する
         If res = DialogResult.OK Then
-            filename = (OpenFileDialog1.FileName)   '選択されたファイルのファイル名を取得
+            filename = OpenFileDialog1.FileName   '選択されたファイルのファイル名を取得
             RootPath = filename.Substring(0, filename.LastIndexOf(IO.Path.DirectorySeparatorChar))  'その部分を代入
             My.Settings.RootPath = RootPath
             If Environment.OSVersion.Platform = PlatformID.Unix Then
@@ -900,7 +885,6 @@ Public Class Form1
         'filename をurlとして読み込む
         Dim mc As MatchCollection
         Dim Pattern As String
-        Dim conLen As String = ""
         Dim chang As Boolean
         'HttpWebResponse を使ってHTMLソースを取得
         'System.Net.HttpWebRequest を作成する
@@ -919,7 +903,6 @@ Public Class Form1
             sr = New System.IO.StreamReader(resStream, enc)
             TextBox1.Text = sr.ReadToEnd()   ' 取得したhtmlソースを読み込む
             sr.Close()   '接続を解放する
-            conLen = hResponse.Headers("Content-Type")   'レスポンスヘッダーの Content-Type を取得
             ' The empty alternatives make the quotes optional, and group 1 runs to the next quote
             ' or ">". Example: content="text/html; charset=euc-jp"> gives "euc-jp", and
             ' charset='utf-8'> gives "utf-8". Only the first hit is used.
@@ -1482,12 +1465,12 @@ Public Class Form1
 
     Private Sub ToolStripButton10_Click(sender As Object, e As EventArgs) Handles ToolStripButton10.Click
         'クイックリファレンスの表示
-        Dim GenForm As New Form4
+        Dim QuickReference As New Form4
 
         Try
-            GenForm.Text = "Quick Reference　.NET Framework の正規表現 - クイック リファレンス"
-            GenForm.TopMost = Me.TopMost
-            GenForm.Show()
+            QuickReference.Text = "Quick Reference　.NET Framework の正規表現 - クイック リファレンス"
+            QuickReference.TopMost = Me.TopMost
+            QuickReference.Show()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "エラー")
@@ -1656,7 +1639,7 @@ Public Class Form1
         Dim res As DialogResult = OpenFileDialog1.ShowDialog()
         'ファイル名を取得する
         If res = DialogResult.OK Then
-            filename = (OpenFileDialog1.FileName)   '選択されたファイルのファイル名を取得
+            filename = OpenFileDialog1.FileName   '選択されたファイルのファイル名を取得
             ToolStripTextBox1.Text = filename
         Else
             Exit Sub
@@ -1684,7 +1667,7 @@ Public Class Form1
             Dim res As DialogResult = OpenFileDialog1.ShowDialog()
             'ファイル名を取得する
             If res = DialogResult.OK Then
-                filename = (OpenFileDialog1.FileName)   '選択されたファイルのファイル名を取得
+                filename = OpenFileDialog1.FileName   '選択されたファイルのファイル名を取得
                 RootPath = filename.Substring(0, filename.LastIndexOf(IO.Path.DirectorySeparatorChar))  'その部分を代入
                 My.Settings.RootPath = RootPath
                 LoadShortcut()
@@ -1729,7 +1712,7 @@ Public Class Form1
         Dim res As DialogResult = SaveFileDialog1.ShowDialog()
         'ファイル名を取得する
         If res = DialogResult.OK Then
-            filename = (SaveFileDialog1.FileName)   '選択されたファイルのファイル名を取得
+            filename = SaveFileDialog1.FileName   '選択されたファイルのファイル名を取得
             '保存先フォルダ名を格納
             RootPath = filename.Substring(0, filename.LastIndexOf(IO.Path.DirectorySeparatorChar))  'その部分を代入
             My.Settings.RootPath = RootPath
@@ -1761,7 +1744,7 @@ Public Class Form1
         Dim res As DialogResult = SaveFileDialog1.ShowDialog()
         'ファイル名を取得する
         If res = DialogResult.OK Then
-            filename = (SaveFileDialog1.FileName)   '選択されたファイルのファイル名を取得
+            filename = SaveFileDialog1.FileName   '選択されたファイルのファイル名を取得
             'ファイルセーブ
             Dim sw As New IO.StreamWriter(filename, False, System.Text.Encoding.Default)  'ファイル書き込み用オブジェクトの生成
             ' The URL goes on the second line without "URL="; LoadShortcut accepts this because it
