@@ -23,7 +23,6 @@ Public Class Form4
     ''' </summary>
     Dim dspBMK As Integer = 0           'ブックマークバッファ内の設定位置
     Dim K As Integer                    'ブックマークバッファのカウント
-    Dim MenuCOntrol As String = ""      'メニューが押されたのか、リストが押されたのを区別する
     Dim PreWord As String = ""          '一時記憶
     ''' <summary>
     ''' Opens or creates the key under HKCU when the form is constructed. It is closed only in
@@ -36,8 +35,6 @@ Public Class Form4
         "FEATURE_BROWSER_EMULATION"
     Private process_name As String =
         System.Diagnostics.Process.GetCurrentProcess().ProcessName & ".exe"
-    Private process_dbg_name As String =
-        System.Diagnostics.Process.GetCurrentProcess().ProcessName & ".vshost.exe"
     ''' <summary>
     ''' WebBrowserの初期設定
     ''' </summary>
@@ -138,7 +135,6 @@ Public Class Form4
         その他の構成体ToolStripMenuItem.Checked = False
         正規表現のオブジェクトモデルToolStripMenuItem.Checked = False
         正規表現の動作の詳細ToolStripMenuItem.Checked = False
-        正規表現の動作の詳細ToolStripMenuItem.Checked = False
         NETFrameworkでの正規表現に関するベストプラクティスToolStripMenuItem.Checked = False
     End Sub
 
@@ -188,7 +184,6 @@ Public Class Form4
         WebDisplay("https://msdn.microsoft.com/ja-jp/library/4edbef7e%28v=vs.100%29.aspx")
         Me.Text = "Quick Reference 文字のエスケープ"
         ClearCheck()
-        ClearCheck()
         文字のエスケープToolStripMenuItem.Checked = True
     End Sub
 
@@ -200,7 +195,6 @@ Public Class Form4
         Gurd = True         'ガード用　予期しない別のページへいかないため
         WebDisplay("https://msdn.microsoft.com/ja-jp/library/20bw873z%28v=vs.100%29.aspx")
         Me.Text = "Quick Reference 文字クラス"
-        ClearCheck()
         ClearCheck()
         文字クラスToolStripMenuItem.Checked = True
     End Sub
@@ -503,7 +497,6 @@ Public Class Form4
     ''' キーワード検索（1つのみ）
     ''' </summary>
     Private Sub SearchKeyword1()
-        Dim stResult As String = ""
         Doc = Me.WebBrowser1.Document.DomDocument
         Body = CType(Doc.body, IHTMLBodyElement)
 
@@ -544,7 +537,6 @@ Public Class Form4
     ''' キーワード検索（複数）
     ''' </summary>
     Private Sub SearchKeyword()
-        Dim stResult As String = ""
         ' No page, or one still loading, has no document or body to search.
         If Me.WebBrowser1.Document Is Nothing OrElse Me.WebBrowser1.Document.Body Is Nothing Then
             MessageBox.Show("Documentが空です")
