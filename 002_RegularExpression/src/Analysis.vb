@@ -75,11 +75,10 @@ Public Class Analysis
             Return vbCrLf
         End If
 
-        If topChr = "(" AndAlso State1 = False AndAlso State2 = False Then Return vbCrLf
         If Answer.Length = 1 AndAlso topChr = "[" Then Return vbCrLf
         If Answer.Length > 1 AndAlso topChr = "[" AndAlso Mid(Answer, Answer.Length - 1, 2) <> vbCrLf Then Return vbCrLf
         ' Group and anchor markers □ ▲ ◇ ⊥ △ are handled the same way.
-        If Not (topChr <> "□" AndAlso topChr <> "▲" AndAlso topChr <> "◇" AndAlso topChr <> "⊥") OrElse topChr = "△" Then
+        If topChr = "□" OrElse topChr = "▲" OrElse topChr = "◇" OrElse topChr = "⊥" OrElse topChr = "△" Then
             If Answer.Length > 1 AndAlso Mid(Answer, Answer.Length - 1, 2) = vbCrLf Then Return ""
             Return vbCrLf
         End If
@@ -102,12 +101,7 @@ Public Class Analysis
             End If
         End If
 
-        If 32 <= topASC AndAlso topASC < Asc("~") Then
-            If topASC = Asc(" ") And Answer.Length > 1 Then
-                Return If(Mid(Answer, Answer.Length - 1, 1) = "[", "", "")
-            End If
-            Return ""
-        End If
+        If Asc(" ") <= topASC AndAlso topASC < Asc("~") Then Return ""
 
         ' Asc converts through the thread's ANSI code page and returns negative values for
         ' double-byte characters. This branch therefore sees full-width markers such as ▲ or ∈
@@ -240,7 +234,6 @@ Public Class Analysis
                         End If
 
                     Case "{"   '★頭文字が「 { 」 ' 繰り返しNiko--------------------------------------------
-                        Dim Top As Integer = PtNum - 1
                         Answer = DelCrLf(Answer)
                         Answer = Answer & "←この" & Element(Answer) & "が "
                         AddResult("{x")
@@ -375,7 +368,6 @@ Public Class Analysis
         Dim BackSlash As Boolean = False
         Dim FinTag As String
         LastEntry = PtNum
-        Begin = 1
         ' This is a depth scan. Begin starts at 1 for the opening "("; an unescaped "(" adds 1 and
         ' an unescaped ")" subtracts 1. For "(a(b)c)" scanned from position 2, Begin reaches 0 at
         ' 7, so LastEntry = 7.
@@ -628,15 +620,14 @@ Public Class Analysis
         If Tail <> "" Then Tail = NotInsertCrLf(Answer, Mid(Tail, 1, 1)) & Tail
         ' Answer.Length - 2 is the character just before a trailing CRLF. When that character is
         ' "∈", the CRLF is cut, so the Tail marker follows "∈" on the same line.
-        Dim TST As String = Mid(Answer, Answer.Length() - 2, 1)
-        If TST = "∈" Then Answer = Mid(Answer, 1, Answer.Length() - 2)
+        If Mid(Answer, Answer.Length() - 2, 1) = "∈" Then Answer = Mid(Answer, 1, Answer.Length() - 2)
         Return Answer & Tail
     End Function
     '************************************************************************
     Private Function Groupe(ByVal Answer As String, ByVal Terminate As Integer) As String
         Dim Top As Integer
         Dim Fin As String
-        Dim xx As Boolean
+        Dim Negated As Boolean
         Top = PtNum
         ' Finds the closing "]" while skipping escaped characters, so "[\]a]" closes at the last
         ' "]". A "]" right after "[" closes the set at once.
@@ -658,11 +649,11 @@ Public Class Analysis
         Fin = Mid(Patterns, PtNum, 1)
         ' A leading "^" negates the set. It is consumed here so it is not listed as a member.
         If Fin = "^" Then
-            xx = True
+            Negated = True
             PtNum += 1
             Fin = Mid(Patterns, PtNum, 1)
         Else
-            xx = False
+            Negated = False
         End If
         Answer = Answer & NotInsertCrLf(Answer, "[") & "[ "
         Result += "["
@@ -673,7 +664,7 @@ Public Class Analysis
             PtNum += 1
             Select Case Fin
                 Case "]"
-                    If xx = False Then
+                    If Negated = False Then
                         Answer = Answer & " ]内の1文字" & vbCrLf
                         AddResult("]{内1文字}")
                     Else
@@ -746,7 +737,7 @@ Public Class Analysis
         Dim StName As String
         Dim Numeric As Integer
         Dim stNum As String
-        Dim Three1 As Boolean, Three2 As Boolean
+        Dim HasSecondDigit As Boolean, HasThirdDigit As Boolean
         PtNum += 1
         Select Case [char]
             Case "a"   ' \a ビープ音
@@ -914,29 +905,29 @@ Public Class Analysis
                 StName = Mid(Patterns, PtNum + 1, 1)
 
                 If PtnNum = "" Then
-                    Three1 = False
+                    HasSecondDigit = False
                 ElseIf Asc(PtnNum) >= Asc("0") And Asc(PtnNum) <= Asc("9") Then
-                    Three1 = True
+                    HasSecondDigit = True
                 Else
-                    Three1 = False
+                    HasSecondDigit = False
                 End If
 
                 If StName = "" Then
-                    Three2 = False
+                    HasThirdDigit = False
                 ElseIf Asc(StName) >= Asc("0") And Asc(StName) <= Asc("9") Then
-                    Three2 = True
+                    HasThirdDigit = True
                 Else
-                    Three2 = False
+                    HasThirdDigit = False
                 End If
 
-                If Three1 = True Then
+                If HasSecondDigit = True Then
                     If [char] = "8" Or [char] = "9" Then
                         Answer = Answer & [char] & PtnNum
                         AddResult([char] & PtnNum)
                         PtNum += 1
                     Else
                         If [char] = "0" Then
-                            If Three2 = True Then
+                            If HasThirdDigit = True Then
                                 Answer = Answer & NotInsertCrLf(Answer, "(") & "(" & "8進数:" & [char] & PtnNum & StName & ")"
                                 AddResult("[Oct:" & [char] & PtnNum & StName & "]")
                                 PtNum += 2
@@ -946,7 +937,7 @@ Public Class Analysis
                                 PtNum += 1
                             End If
                         Else
-                            If Three2 = True Then
+                            If HasThirdDigit = True Then
                                 stNum = [char] & PtnNum & StName
                                 PtNum += 2
                             Else
