@@ -14,8 +14,8 @@ namespace MenuAddCheckBox
 
         public string TxtName
         {
-            get { return (Control as CheckBox).Text; }
-            set { (Control as CheckBox).Text = value; }
+            get { return CheckBoxControl.Text; }
+            set { CheckBoxControl.Text = value; }
         }
 
         public CheckBox CheckBoxControl
@@ -25,8 +25,8 @@ namespace MenuAddCheckBox
 
         public CheckState checkState
         {
-            get { return ((CheckBox)Control).CheckState; }
-            set { ((CheckBox)Control).CheckState = value; }
+            get { return CheckBoxControl.CheckState; }
+            set { CheckBoxControl.CheckState = value; }
         }
 
         protected override void OnSubscribeControlEvents(Control c)
@@ -50,26 +50,16 @@ namespace MenuAddCheckBox
         {
             ContextMenuStrip ownerRegexmenu = new ContextMenuStrip();
 
-            ToolStripCheckBoxMenuItem rightMenuItem1 = new ToolStripCheckBoxMenuItem("Compiled");
-            ToolStripCheckBoxMenuItem rightMenuItem2 = new ToolStripCheckBoxMenuItem("CultureInvariant");
-            ToolStripCheckBoxMenuItem rightMenuItem3 = new ToolStripCheckBoxMenuItem("ECMAScript");
-            ToolStripCheckBoxMenuItem rightMenuItem4 = new ToolStripCheckBoxMenuItem("ExplicitCapture");
-            ToolStripCheckBoxMenuItem rightMenuItem5 = new ToolStripCheckBoxMenuItem("IgnoreCase");
-            ToolStripCheckBoxMenuItem rightMenuItem6 = new ToolStripCheckBoxMenuItem("IgnorePatternWhitespace");
-            ToolStripCheckBoxMenuItem rightMenuItem7 = new ToolStripCheckBoxMenuItem("Multiline");
-            ToolStripCheckBoxMenuItem rightMenuItem8 = new ToolStripCheckBoxMenuItem("RightToLeft");
-            ToolStripCheckBoxMenuItem rightMenuItem9 = new ToolStripCheckBoxMenuItem("Singleline");
-
             ownerRegexmenu.Items.AddRange(new ToolStripItem[] {
-                rightMenuItem1,
-                rightMenuItem2,
-                rightMenuItem3,
-                rightMenuItem4,
-                rightMenuItem5,
-                rightMenuItem6,
-                rightMenuItem7,
-                rightMenuItem8,
-                rightMenuItem9
+                new ToolStripCheckBoxMenuItem("Compiled"),
+                new ToolStripCheckBoxMenuItem("CultureInvariant"),
+                new ToolStripCheckBoxMenuItem("ECMAScript"),
+                new ToolStripCheckBoxMenuItem("ExplicitCapture"),
+                new ToolStripCheckBoxMenuItem("IgnoreCase"),
+                new ToolStripCheckBoxMenuItem("IgnorePatternWhitespace"),
+                new ToolStripCheckBoxMenuItem("Multiline"),
+                new ToolStripCheckBoxMenuItem("RightToLeft"),
+                new ToolStripCheckBoxMenuItem("Singleline")
             });
 
             return ownerRegexmenu;
