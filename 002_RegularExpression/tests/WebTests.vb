@@ -1,4 +1,4 @@
-''' <summary>Reading web pages (job 7), the encoding choice (ComboBox2) and URL shortcut files.</summary>
+''' <summary>Reading web pages, the encoding choice (ComboBox2) and URL shortcut files.</summary>
 Public Class WebTests
     Inherits FormTestBase
 
